@@ -55,10 +55,10 @@ Module TestHelpers
         Return messages
     End Function
 
-    Function OpenFolder(form As FITSReader.Form1, folder As String, Optional result As DialogResult = DialogResult.OK) As List(Of String)
+    Sub OpenFolder(form As FITSReader.Form1, folder As String, Optional result As DialogResult = DialogResult.OK)
         form.FolderBrowserDialog1.SelectedPath = folder
-        Return Answering(AddressOf form.fitsOpenItem.PerformClick, result)
-    End Function
+        Answering(AddressOf form.fitsOpenItem.PerformClick, result)
+    End Sub
 
     ''' <summary>Opens the folder, sets the options (Open checks all four frame types), then presses Process; returns the messages shown.</summary>
     Function Process(form As FITSReader.Form1, folder As String, Optional options As Action = Nothing) As List(Of String)
