@@ -42,12 +42,11 @@ Public Class JobTests
         WriteFits(Path.Combine(folder, "cal", "b.fit"), Frame("Bias Frame", "Red", "-20", "0"))
         Using form = NewForm()
             Assert.Empty(Process(form, folder))
-            Dim stars = "**********|**********|**********|"
             Dim dashes = "|----------|----------|----------|"
-            Assert.Equal({stars & "Light Frames|**********|**********|**********", "Light|Red|3|-20|1|300|15", "Grand Total|Red|3" & dashes & "15",
-                          stars & "Flat Frames|**********|**********|**********", "Flat|Red|1|-20|1||", "Grand Total|Red|1" & dashes,
-                          stars & "Dark Frames|**********|**********|**********", "Dark|Red|1|-20|1|300|5", "Grand Total|Red|1" & dashes & "5",
-                          stars & "Bias Frames|**********|**********|**********", "Bias|Red|1|-20|1|0|0", "Grand Total|Red|1" & dashes & "0"},
+            Assert.Equal({Banner("Light"), "Light|Red|3|-20|1|300|15", "Grand Total|Red|3" & dashes & "15",
+                          Banner("Flat"), "Flat|Red|1|-20|1||", "Grand Total|Red|1" & dashes,
+                          Banner("Dark"), "Dark|Red|1|-20|1|300|5", "Grand Total|Red|1" & dashes & "5",
+                          Banner("Bias"), "Bias|Red|1|-20|1|0|0", "Grand Total|Red|1" & dashes & "0"},
                          Rows(form))
             Assert.Equal({"M 42", "ST-8", "Newt 200", folder}, {form.TextBox1.Text, form.TextBox2.Text, form.TextBox3.Text, form.TextBox4.Text})
             For Each box In {form.LightsChkd, form.FlatsChkd, form.DarksChkd, form.BiasChkd}

@@ -1,12 +1,6 @@
 ''' <summary>The rules, branches and error paths that Process rests on, through Form1's own controls.</summary>
 Public Class ProcessRuleTests
 
-    Private Const Stars = "**********|**********|**********|"
-
-    Private Shared Function Banner(type As String) As String
-        Return Stars & type & " Frames|**********|**********|**********"
-    End Function
-
     <Fact>
     Public Sub RowsMergeOnlyWhenAllKeysMatchAndGroupByType()
         Dim folder = NewFolder()

@@ -73,6 +73,11 @@ Module TestHelpers
         Return form
     End Function
 
+    ''' <summary>The banner row that starts a frame type's rows in the grid.</summary>
+    Function Banner(type As String) As String
+        Return "**********|**********|**********|" & type & " Frames|**********|**********|**********"
+    End Function
+
     ''' <summary>The grid's rows, each as its cells joined by |.</summary>
     Function Rows(form As FITSReader.Form1) As List(Of String)
         Return form.FilterDataGridView.Rows.Cast(Of DataGridViewRow).
