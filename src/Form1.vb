@@ -66,8 +66,8 @@ Public Class Form1
 
     ''' <summary>
     ''' Opening a folder re-checks all four frame types and resets their colours. It also clears
-    ''' GotCam, GotTel and GotTar, so the next run takes camera, telescope and target again from the
-    ''' first file that has them.
+    ''' GotCam, GotTel and GotTar and the target, camera and telescope found last time, so the next run
+    ''' takes them again from the first file that has them, or shows "Unable to determine".
     ''' </summary>
     Private Sub OpenToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles fitsOpenItem.Click
         FilterDataGridView.Rows.Clear()
@@ -77,6 +77,9 @@ Public Class Form1
         GotCam = 0
         GotTel = 0
         GotTar = 0
+        FitsTargetFound = Nothing
+        CameraFound = Nothing
+        TelescopeFound = Nothing
         FilterDataGridView.Rows.Clear()
         With LightsChkd
             .BackColor = Color.WhiteSmoke

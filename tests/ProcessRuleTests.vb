@@ -149,7 +149,9 @@ Public Class ProcessRuleTests
     <Fact>
     Public Sub OpeningAgainClearsTheLastRun()
         Dim folder = NewFolder()
-        WriteFits(Path.Combine(folder, "1.fit"), Frame("Light", "R", "-20", "60").Concat({Card("OBJECT", "'M 31'")}).ToArray())
+        WriteFits(Path.Combine(folder, "1.fit"), Frame("Light", "R", "-20", "60").Concat({Card("OBJECT", "'M 31'"), Card("USER_2", "'ST-8'"), Card("TELESCOP", "'Newt 200'")}).ToArray())
+        Dim bare = NewFolder()
+        WriteFits(Path.Combine(bare, "1.fit"), Frame("Dark", "R", "-10", "300"))
         Using form = NewForm()
             Process(form, folder, Sub() form.FlatsChkd.Checked = False)
             form.CheckBox3.Checked = True
@@ -161,6 +163,8 @@ Public Class ProcessRuleTests
                 Assert.True(box.Checked)
                 Assert.Equal(Color.WhiteSmoke, box.BackColor)
             Next
+            Process(form, bare)
+            Assert.Equal({"Unable to determine", "Unable to determine", "Unable to determine"}, {form.TextBox1.Text, form.TextBox2.Text, form.TextBox3.Text})
         End Using
     End Sub
 
