@@ -185,6 +185,8 @@ Public Class Form1
                 End If
             Next
         Catch
+            ' An empty or unreadable file throws in LineInput before its FileClose, so it is closed here.
+            FileClose(i)
             'In the event that someone selects the Root directory which would throw an exception.
             'or In the event that someone selects the Root folder for processing.
             MsgBox("A folder selected for processing is either empty or possibly compressed. " & _
@@ -881,6 +883,9 @@ Public Class Form1
             Next
         Next
         FSRecCnt = Me.a
+        ' With no checked type found, FilSorted holds no row, so -1 keeps the loops over it from
+        ' reading an empty row 0.
+        If Loaded = 0 Then FSRecCnt = -1
     End Sub
     ''' <summary>
     ''' Copies all seven columns of LightSumArray row i into FilSorted row a. It uses x as its
