@@ -901,9 +901,9 @@ Public Class Form1
             FilSorted(a, 5) = ""
         End If
         ListBox1.Items.Add(FilSorted(Me.a, 0) + "   " + FilSorted(Me.a, 1) + "   " + _
-                                                CStr(FilSorted(Me.a, 2)) + "   " + CStr(FilSorted(Me.a, 3)) + _
-                                                "   " + CStr(FilSorted(Me.a, 4)) + "   " + CStr(FilSorted(Me.a, 5)) + _
-                                                "   " + CStr(FilSorted(Me.a, 6)))
+                                                FilSorted(Me.a, 2) + "   " + FilSorted(Me.a, 3) + _
+                                                "   " + FilSorted(Me.a, 4) + "   " + FilSorted(Me.a, 5) + _
+                                                "   " + FilSorted(Me.a, 6))
     End Sub
     ''' <summary>
     ''' A type that is checked but not found gets a notice row and a red checkbox. It is set to 2 so
