@@ -123,11 +123,9 @@ Public Class Form1
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ProcessButton.Click
         FileCount = 0
         TempCounter = 0
-        Dim FilesToProcess As String
         ' This first pass only counts files, so LightsArray and the progress bar can be sized
         ' before any header is read.
         For Each foundFile As String In My.Computer.FileSystem.GetFiles(ProcFldrName, FileIO.SearchOption.SearchAllSubDirectories, "*.fit")
-            FilesToProcess = foundFile
             TempCounter = TempCounter + 1  'This variable is used to set the boundaries for the PB1 processing.
         Next
         ' Rows 0 to TempCounter give one more row than there are files, so every accepted file has
