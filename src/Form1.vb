@@ -59,7 +59,7 @@ Public Class Form1
 
     End Sub
 
-    Private Sub FileToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles fitsFileMenu.Click
+    Private Sub fitsFileMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles fitsFileMenu.Click
 
     End Sub
 
@@ -69,7 +69,7 @@ Public Class Form1
     ''' GotCam, GotTel and GotTar and the target, camera and telescope found last time, so the next run
     ''' takes them again from the first file that has them, or shows "Unable to determine".
     ''' </summary>
-    Private Sub OpenToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles fitsOpenItem.Click
+    Private Sub fitsOpenItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles fitsOpenItem.Click
         FilterDataGridView.Rows.Clear()
         FolderBrowserDialog1.Description = "Select Folder to Process"
 
@@ -120,7 +120,7 @@ Public Class Form1
     ''' LSARecCnt, GTRecCnt) instead of taking parameters, so each loop must leave those set before
     ''' calling them.
     ''' </summary>
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ProcessButton.Click
+    Private Sub ProcessButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ProcessButton.Click
         FileCount = 0
         TempCounter = 0
         ' This first pass only counts files, so LightsArray and the progress bar can be sized
@@ -1012,7 +1012,7 @@ Public Class Form1
         End
     End Sub
 
-    Private Sub CheckBox2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GrandTotalsChkd.CheckedChanged
+    Private Sub GrandTotalsChkd_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GrandTotalsChkd.CheckedChanged
 
     End Sub
 
@@ -1024,7 +1024,7 @@ Public Class Form1
 
     End Sub
 
-    Private Sub DataGridView1_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles FilterDataGridView.CellContentClick
+    Private Sub FilterDataGridView_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles FilterDataGridView.CellContentClick
 
     End Sub
 
